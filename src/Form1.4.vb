@@ -453,8 +453,8 @@ Partial Public Class Form1
                 Dim fSelectedFile As New System.IO.FileInfo(strPath)
                 If fSelectedFile.Exists Then
                     ' Sets the folder part of the file's full path, without the trailing
-                    ' backslash. For example, C:\Plots\a.plt gives C:\Plots.
-                    Button1.Text = fSelectedFile.FullName.Substring(0, fSelectedFile.FullName.LastIndexOf("\"))
+                    ' separator ("\" or "/"). For example, C:\Plots\a.plt gives C:\Plots.
+                    Button1.Text = fSelectedFile.FullName.Substring(0, fSelectedFile.FullName.LastIndexOfAny("\/".ToCharArray))
                     If CheckIfPlotFile(fSelectedFile.FullName) = True Then
                         PlotViewer_LoadFile(fSelectedFile.FullName)
                         ' Set only when the file was a plot file and was loaded. This suppresses

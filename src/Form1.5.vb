@@ -379,9 +379,9 @@ Partial Public Class Form1
             OpenFileDialog1.Filter = My.Resources.strFILTER1 & " (*.plt)|*.plt|" & My.Resources.strFILTER2 & " (*.*)|*.*"
             If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 Dim NewFolder As String = OpenFileDialog1.FileName
-                ' Cuts at the last backslash, e.g. "C:\Plots\a.plt" gives "C:\Plots"; a file in a
+                ' Cuts at the last "\" or "/", e.g. "C:\Plots\a.plt" gives "C:\Plots"; a file in a
                 ' drive root gives "C:" with no trailing backslash.
-                NewFolder = NewFolder.Substring(0, NewFolder.LastIndexOf("\"))
+                NewFolder = NewFolder.Substring(0, NewFolder.LastIndexOfAny("\/".ToCharArray))
                 Button1.Text = NewFolder
                 ListView1_Fill()
             End If

@@ -49,7 +49,7 @@ Partial Public Class Form1
         If CheckIfPlotFile(PlotFile) = True Then
 
             'Save speichern
-            My.Settings.FD_PV_OpenPlotFile = PlotFile.Substring(0, PlotFile.LastIndexOf("\"))
+            My.Settings.FD_PV_OpenPlotFile = PlotFile.Substring(0, PlotFile.LastIndexOfAny("\/".ToCharArray))
             My.Settings.FD_PV_OpenCompareFile = My.Settings.FD_PV_OpenPlotFile                  'Alternative Pfade anpassen
             My.Settings.FD_PV_ExportPlotFile = My.Settings.FD_PV_OpenPlotFile                   'Alternative Pfade anpassen
 
@@ -73,10 +73,10 @@ Partial Public Class Form1
             'Zoom
             AxScviewer2.SetZoomType(1)      '1=Fit, 0=Orginal
 
-            ' PlotFile must contain a backslash: LastIndexOf returns -1 otherwise and Substring
+            ' PlotFile must contain a "\" or "/": LastIndexOfAny returns -1 otherwise and Substring
             ' throws, here and in the settings lines above.
-            PlotViewerPathName = PlotFile.Substring(0, PlotFile.LastIndexOf("\"))               ' Pfad ohne Datei für ToolStripComboBox
-            PlotViewerFileName = PlotFile.Substring(PlotFile.LastIndexOf("\") + 1)              ' Datei
+            PlotViewerPathName = PlotFile.Substring(0, PlotFile.LastIndexOfAny("\/".ToCharArray))               ' Pfad ohne Datei für ToolStripComboBox
+            PlotViewerFileName = PlotFile.Substring(PlotFile.LastIndexOfAny("\/".ToCharArray) + 1)              ' Datei
 
             'PenSet laden
             AxScviewer2.UsePenTable = My.Settings.PersonalPenSettings

@@ -583,8 +583,8 @@ ErrorMessage:   ' Called when errors occur.
 
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             ' Remembers the folder for next time. A file chosen in the dialog always has a full
-            ' path containing "\".
-            My.Settings.FD_PenSetFile = OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOf("\"))
+            ' path containing "\" or "/".
+            My.Settings.FD_PenSetFile = OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOfAny("\/".ToCharArray))
             My.Settings.PersonalPenSettingsCurrent = OpenFileDialog1.FileName
             ' The result is not used. An invalid choice reopens the dialog through
             ' CheckPenSetFile, until the user cancels or picks a valid file.

@@ -60,7 +60,7 @@ Partial Public Class Form1
         Return fileSel
     End Function
 
-    Private Sub File_ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub File_ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles File1ToolStripMenuItem.Click, File2ToolStripMenuItem.Click, File3ToolStripMenuItem.Click, File4ToolStripMenuItem.Click, File5ToolStripMenuItem.Click, File6ToolStripMenuItem.Click, File1ToolStripMenuItem1.Click, File2ToolStripMenuItem1.Click, File3ToolStripMenuItem1.Click, File4ToolStripMenuItem1.Click, File5ToolStripMenuItem1.Click, File6ToolStripMenuItem1.Click
 
         Dim SelectedItem As ToolStripMenuItem
         SelectedItem = sender
@@ -237,7 +237,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Print_ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
-    Handles Print3ToolStripMenuItem1.Click, Print4ToolStripMenuItem1.Click
+    Handles Print3ToolStripMenuItem1.Click, Print4ToolStripMenuItem1.Click, Print1ToolStripMenuItem.Click, Print2ToolStripMenuItem.Click, Print3ToolStripMenuItem.Click, Print4ToolStripMenuItem.Click, Print1ToolStripMenuItem1.Click, Print2ToolStripMenuItem1.Click
 
         ' Print settings are copied from My.Settings before every print choice, so a change made
         ' in the options applies to the next print.
@@ -347,7 +347,7 @@ Partial Public Class Form1
     Handles Edit1ToolStripMenuItem1.Click, Edit2ToolStripMenuItem1.Click, Edit3ToolStripMenuItem1.Click,
     Edit4ToolStripMenuItem1.Click, Edit5ToolStripMenuItem1.Click, Edit6ToolStripMenuItem1.Click,
     Edit7ToolStripMenuItem1.Click, Edit8ToolStripMenuItem1.Click, Edit9ToolStripMenuItem1.Click,
-    Edit10ToolStripMenuItem1.Click,
+    Edit10ToolStripMenuItem1.Click, Edit1ToolStripMenuItem.Click, Edit2ToolStripMenuItem.Click, Edit3ToolStripMenuItem.Click, Edit4ToolStripMenuItem.Click, Edit5ToolStripMenuItem.Click, Edit6ToolStripMenuItem.Click, Edit7ToolStripMenuItem.Click, Edit8ToolStripMenuItem.Click, Edit9ToolStripMenuItem.Click, Edit10ToolStripMenuItem.Click,
     Edit2_1ToolStripMenuItem.Click, Edit2_2ToolStripMenuItem.Click, Edit2_3ToolStripMenuItem.Click, Edit2_4ToolStripMenuItem.Click,
     Edit2_1ToolStripMenuItem1.Click, Edit2_2ToolStripMenuItem1.Click, Edit2_3ToolStripMenuItem1.Click, Edit2_4ToolStripMenuItem1.Click
 
@@ -521,7 +521,7 @@ Partial Public Class Form1
 
     Private Sub Zoom_ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles Zoom1ToolStripMenuItem.Click, Zoom2ToolStripMenuItem.Click, Zoom3ToolStripMenuItem.Click,
-    Zoom4ToolStripMenuItem.Click, Zoom5ToolStripMenuItem.Click,
+    Zoom4ToolStripMenuItem.Click, Zoom5ToolStripMenuItem.Click, Zoom6ToolStripMenuItem.Click, Zoom7ToolStripMenuItem.Click,
     Zoom1ToolStripMenuItem1.Click, Zoom2ToolStripMenuItem1.Click, Zoom3ToolStripMenuItem1.Click,
     Zoom4ToolStripMenuItem1.Click, Zoom5ToolStripMenuItem1.Click,
     Zoom6ToolStripMenuItem1.Click, Zoom7ToolStripMenuItem1.Click

@@ -1,0 +1,50 @@
+''' <summary>Job 2: the file list of a folder, "only show plot files", and the folder button.</summary>
+Public Class FileListTests
+    Inherits FormTest
+
+    Private Function Row(ByVal name As String) As ListViewItem
+        Return Form.ListView1.Items.Cast(Of ListViewItem).First(Function(i) i.Text = name)
+    End Function
+
+    <Fact>
+    Sub ListsPlotAndOtherFilesAndCountsPlotFiles()
+        WritePlot(Path.Combine(Dir, "a.plt"), A1Page, A1Page)
+        WritePlot(Path.Combine(Dir, "b.hpgl"), A1Page)
+        File.WriteAllText(Path.Combine(Dir, "notes.txt"), "just some notes")
+        Start()
+        Assert.Equal(3, Form.ListView1.Items.Count)
+        Dim a As ListViewItem = Row("a.plt")
+        Assert.Equal(New FileInfo(Path.Combine(Dir, "a.plt")).Length.ToString, a.SubItems(1).Text)
+        Assert.Equal(New FileInfo(Path.Combine(Dir, "a.plt")).LastWriteTime.ToString, a.SubItems(2).Text)
+        Assert.Equal({"0", Res.strNO}, {a.SubItems(3).Text, a.SubItems(4).Text})
+        Assert.Equal({"0", Res.strNO}, {Row("b.hpgl").SubItems(3).Text, Row("b.hpgl").SubItems(4).Text})
+        Assert.Equal({"-", "-"}, {Row("notes.txt").SubItems(3).Text, Row("notes.txt").SubItems(4).Text})
+        Assert.Equal("2", Form.Label12.Text)
+        Assert.Equal("2", Form.Label20.Text)
+
+        Form.OnlyShowPlotFilesToolStripMenuItem.PerformClick()
+        Assert.Equal({"a.plt", "b.hpgl"}, Form.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).OrderBy(Function(n) n))
+        Assert.True(Settings.OnlyShowPlotFiles)
+        Form.OnlyShowPlotFilesToolStripMenuItem1.PerformClick()
+        Assert.Equal(3, Form.ListView1.Items.Count)
+    End Sub
+
+    <Fact>
+    Sub FolderButtonTakesTheChosenFilesFolder()
+        Dim other As String = Path.Combine(Dir, "other")
+        Directory.CreateDirectory(other)
+        WritePlot(Path.Combine(other, "c.plt"), A1Page)
+        Start()
+        Answers.Enqueue(ChooseFile(Path.Combine(other, "c.plt")))
+        Form.Button1.PerformClick()
+        Assert.Equal(other, Form.Button1.Text)
+        Assert.Equal("c.plt", Form.ListView1.Items(0).Text)
+    End Sub
+
+    <Fact>
+    Sub EmptyFolderIsReported()
+        Start()
+        Assert.Contains(Res.strNOFILESFOUNDINFOLDER & "!", Messages)
+        Assert.False(Form.Button2.Enabled)
+    End Sub
+End Class
