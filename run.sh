@@ -62,6 +62,10 @@ run ""
 run CommandLineConverterTests "$WIN\\a.plt" '/e(png,bmp)' /f /n
 run CommandLineErrorTests "$WIN\\b.plt" '/e(png,xyz)' /n
 run CommandLineErrorTests "$WIN\\b.plt" '/e(png' /n
+run CommandLineErrorTests "$WIN\\b.plt" '/e(png)' '/s(0)'
+run CommandLineErrorTests "$WIN\\b.plt" '/e(png)' '/r(300)'
+run CommandLineErrorTests "$WIN\\b.plt" '/e(png)' '/b(16)'
+run CommandLineErrorTests "$WIN\\b.plt" '/e(png)' '/d(100)'
 run CommandLinePlotFileTests "$WIN\\c.plt"
 rm -rf "$CL"
 echo "$PASSED passed, $FAILED failed"

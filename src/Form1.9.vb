@@ -123,7 +123,7 @@ Partial Public Class Form1
             If SaveFileDialog1.ShowDialog = DialogResult.OK Then
                 ' The export folder and chosen format are saved only after the dialog is
                 ' confirmed, so the next export starts from them.
-                My.Settings.FD_PV_ExportPlotFile = SaveFileDialog1.FileName.Substring(0, SaveFileDialog1.FileName.LastIndexOf("\"))
+                My.Settings.FD_PV_ExportPlotFile = SaveFileDialog1.FileName.Substring(0, SaveFileDialog1.FileName.LastIndexOfAny("\/".ToCharArray))
                 My.Settings.PV_FilterIndex = SaveFileDialog1.FilterIndex
 
                 ' The progress bar has a single step, from 0 to 1, for the whole export.
@@ -210,13 +210,13 @@ Partial Public Class Form1
             If OpenFileDialog1.ShowDialog = DialogResult.OK Then
                 ' The folder is remembered before the plot check, so it is saved even when the
                 ' chosen file is rejected.
-                My.Settings.FD_PV_OpenCompareFile = OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOf("\"))
+                My.Settings.FD_PV_OpenCompareFile = OpenFileDialog1.FileName.Substring(0, OpenFileDialog1.FileName.LastIndexOfAny("\/".ToCharArray))
                 If CheckIfPlotFile(OpenFileDialog1.FileName) = True Then
                     AxScviewer2.AddCompareDocument(OpenFileDialog1.FileName)
                     ToolStripLabel1.Visible = True
                     ' Only the file name is shown in the label. The full path goes into the
                     ' tooltip.
-                    ToolStripLabel1.Text = My.Resources.strCOMPAREFILE & ": " & OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOf("\") + 1)
+                    ToolStripLabel1.Text = My.Resources.strCOMPAREFILE & ": " & OpenFileDialog1.FileName.Substring(OpenFileDialog1.FileName.LastIndexOfAny("\/".ToCharArray) + 1)
                     ToolStripLabel1.ToolTipText = OpenFileDialog1.FileName
                 Else
                     MsgBox(My.Resources.strNOPLOTFILE & "!", MsgBoxStyle.Exclamation, Text)

@@ -97,17 +97,6 @@ Public Class FormOptionen
         Form1.PenSwitcher()
     End Sub
 
-    Private Sub CheckBox6_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox6.CheckedChanged
-        RadioButton3.Enabled = CheckBox6.Checked
-        RadioButton4.Enabled = CheckBox6.Checked
-    End Sub
-
-    Private Sub CheckBox7_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBox7.CheckedChanged
-        ' As on Form1's print page: fitting to the page leaves no scale to set.
-        NumericUpDown2.Enabled = Not CheckBox7.Checked
-        Label3.Enabled = Not CheckBox7.Checked
-    End Sub
-
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         ' LoadPenSetFile sets PersonalPenSettingsCurrent itself when a file is chosen.
         Form1.LoadPenSetFile()

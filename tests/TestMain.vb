@@ -12,6 +12,8 @@ Module TestMain
         Dim done As New ManualResetEvent(False)
         Dim only As String = Environment.GetEnvironmentVariable("PM_TESTCLASS")
         Using runner As AssemblyRunner = AssemblyRunner.WithoutAppDomain(GetType(TestMain).Assembly.Location)
+            Dim current As String = ""
+            runner.OnTestStarting = Sub(info) current = info.TestDisplayName
             runner.OnTestPassed = Sub(info) Interlocked.Increment(passed)
             runner.OnTestFailed = Sub(info)
                                       Interlocked.Increment(failed)
@@ -24,7 +26,12 @@ Module TestMain
             Else
                 runner.Start("PlotManager.Tests." & only, parallel:=False)
             End If
-            done.WaitOne()
+            ' A dialog that nothing answers would hold a run for good: it fails after five minutes.
+            If Not done.WaitOne(TimeSpan.FromMinutes(5)) Then
+                Console.WriteLine("FAILED " & current & ": did not finish in five minutes")
+                Console.WriteLine(passed & " passed, " & failed + 1 & " failed")
+                Environment.Exit(1)
+            End If
             Thread.Sleep(100)
         End Using
         Console.WriteLine(passed & " passed, " & failed & " failed")

@@ -82,13 +82,17 @@ Friend Module Ui
         Handled.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
     End Sub
 
-    ''' <summary>An answer for a Mono file dialog: types path as the file name and presses Open
-    ''' (or Save).</summary>
+    ''' <summary>An answer for a Mono file dialog: goes to the file's folder (the dialog may start
+    ''' in one that is gone), then types the file name and presses Open (or Save).</summary>
     Function ChooseFile(ByVal path As String) As Action(Of Form)
         Return Sub(d As Form)
                    Dim label As Label = d.Controls.OfType(Of Label).First(Function(l) l.Text.StartsWith("File name"))
-                   d.Controls.OfType(Of ComboBox).OrderBy(Function(c) Math.Abs(c.Top - label.Top)).First().Text = path
-                   d.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save").PerformClick()
+                   Dim name As ComboBox = d.Controls.OfType(Of ComboBox).OrderBy(Function(c) Math.Abs(c.Top - label.Top)).First()
+                   Dim ok As Button = d.Controls.OfType(Of Button).First(Function(b) b.Text = "Open" OrElse b.Text = "Save")
+                   name.Text = IO.Path.GetDirectoryName(path)
+                   ok.PerformClick()
+                   name.Text = path
+                   ok.PerformClick()
                End Sub
     End Function
 
@@ -110,7 +114,12 @@ Public MustInherit Class FormTest
 
     Protected Sub New()
         Directory.CreateDirectory(Dir)
-        Settings.Reset()
+        ' Every setting back to its default, set by hand: Settings.Reset() did not always do it here.
+        For Each p As Configuration.SettingsProperty In Settings.Properties
+            Settings(p.Name) = ComponentModel.TypeDescriptor.GetConverter(p.PropertyType).ConvertFromInvariantString(CStr(p.DefaultValue))
+        Next
+        ' Mono's file dialog opens the folder it used last, kept here; a deleted one stops it.
+        File.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".mono", "mwf_config"))
     End Sub
 
     Protected Function Start() As Form1
