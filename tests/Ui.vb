@@ -70,6 +70,9 @@ Friend Module Ui
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Modal OrElse Handled.Contains(f) Then Continue For
             Handled.Add(f)
+            ' Mono shows a file dialog's form again the next time: it is answered again then.
+            RemoveHandler f.VisibleChanged, AddressOf Hidden
+            AddHandler f.VisibleChanged, AddressOf Hidden
             If f.GetType.Name = "MessageBoxForm" Then
                 Messages.Add(CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                 f.DialogResult = If(Answers.Count > 0 AndAlso TypeOf Answers.Peek Is DialogResult, CType(Answers.Dequeue, DialogResult), DialogResult.No)
@@ -80,6 +83,10 @@ Friend Module Ui
             End If
         Next
         Handled.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
+    End Sub
+
+    Private Sub Hidden(ByVal sender As Object, ByVal e As EventArgs)
+        If Not CType(sender, Form).Visible Then Handled.Remove(CType(sender, Form))
     End Sub
 
     ''' <summary>An answer for a Mono file dialog: goes to the file's folder (the dialog may start
@@ -118,8 +125,10 @@ Public MustInherit Class FormTest
         For Each p As Configuration.SettingsProperty In Settings.Properties
             Settings(p.Name) = ComponentModel.TypeDescriptor.GetConverter(p.PropertyType).ConvertFromInvariantString(CStr(p.DefaultValue))
         Next
-        ' Mono's file dialog opens the folder it used last, kept here; a deleted one stops it.
+        ' Mono's file dialog opens the folder it used last, kept here, or else the desktop; a
+        ' folder that is not there stops it.
         File.Delete(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), ".mono", "mwf_config"))
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
     End Sub
 
     Protected Function Start() As Form1
