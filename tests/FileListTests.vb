@@ -42,6 +42,23 @@ Public Class FileListTests
     End Sub
 
     <Fact>
+    Sub FolderButtonTakesTheChosenFolderWhenSetToFolders()
+        Dim other As String = Path.Combine(Dir, "other")
+        Directory.CreateDirectory(other)
+        WritePlot(Path.Combine(other, "c.plt"), A1Page)
+        Settings.GO_Folder = True
+        Start()
+        Answers.Enqueue(New Action(Of Form)(
+            Sub(d As Form)
+                Form.FolderBrowserDialog1.SelectedPath = other
+                d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+            End Sub))
+        Form.Button1.PerformClick()
+        Assert.Equal(other, Form.Button1.Text)
+        Assert.Equal("c.plt", Form.ListView1.Items(0).Text)
+    End Sub
+
+    <Fact>
     Sub EmptyFolderIsReported()
         Start()
         Assert.Contains(Res.strNOFILESFOUNDINFOLDER & "!", Messages)
