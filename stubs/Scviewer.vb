@@ -397,10 +397,9 @@ Namespace AxSCVIEWERLib
     End Class
 
     Public Class _DScviewerEvents_MouseMoveEvent
-        Public button, shift As Short
-        Public x, y As Integer
+        Inherits _DScviewerEvents_MouseDownEvent
         Public Sub New(ByVal button As Short, ByVal shift As Short, ByVal x As Integer, ByVal y As Integer)
-            Me.button = button : Me.shift = shift : Me.x = x : Me.y = y
+            MyBase.New(button, shift, x, y)
         End Sub
     End Class
 

@@ -29,23 +29,31 @@ Public Class FileListTests
         Assert.Equal(3, Form.ListView1.Items.Count)
     End Sub
 
-    <Fact>
-    Sub FolderButtonTakesTheChosenFilesFolder()
+    ''' <summary>A folder "other" holding c.plt.</summary>
+    Private Function OtherFolder() As String
         Dim other As String = Path.Combine(Dir, "other")
         Directory.CreateDirectory(other)
         WritePlot(Path.Combine(other, "c.plt"), A1Page)
-        Start()
-        Answers.Enqueue(ChooseFile(Path.Combine(other, "c.plt")))
+        Return other
+    End Function
+
+    Private Sub ClickFolderButtonAndSee(ByVal other As String)
         Form.Button1.PerformClick()
         Assert.Equal(other, Form.Button1.Text)
         Assert.Equal("c.plt", Form.ListView1.Items(0).Text)
     End Sub
 
     <Fact>
+    Sub FolderButtonTakesTheChosenFilesFolder()
+        Dim other As String = OtherFolder()
+        Start()
+        Answers.Enqueue(ChooseFile(Path.Combine(other, "c.plt")))
+        ClickFolderButtonAndSee(other)
+    End Sub
+
+    <Fact>
     Sub FolderButtonTakesTheChosenFolderWhenSetToFolders()
-        Dim other As String = Path.Combine(Dir, "other")
-        Directory.CreateDirectory(other)
-        WritePlot(Path.Combine(other, "c.plt"), A1Page)
+        Dim other As String = OtherFolder()
         Settings.GO_Folder = True
         Start()
         Answers.Enqueue(New Action(Of Form)(
@@ -53,9 +61,7 @@ Public Class FileListTests
                 Form.FolderBrowserDialog1.SelectedPath = other
                 d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
             End Sub))
-        Form.Button1.PerformClick()
-        Assert.Equal(other, Form.Button1.Text)
-        Assert.Equal("c.plt", Form.ListView1.Items(0).Text)
+        ClickFolderButtonAndSee(other)
     End Sub
 
     <Fact>
