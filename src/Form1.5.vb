@@ -436,6 +436,7 @@ Partial Public Class Form1
         ListView1.FullRowSelect = True
         ListView1.MultiSelect = False
         ListView1.HideSelection = False
+        ListView1.Sorting = SortOrder.None ' Mono makes its name sorter anew only when Sorting changes
         ListView1.Sorting = SortOrder.Ascending
         ListView1.SmallImageList = ImageList1
 
@@ -595,9 +596,9 @@ Partial Public Class Form1
                 Label27.Text = My.Resources.strPLEASEWAIT & " ..." & vbNewLine & vbNewLine & My.Resources.strCREATINGLISTVIEW & vbNewLine & vbNewLine & My.Resources.strFILE & ": " & x + 1 & "/" & ListView1.Items.Count
                 Dim lvi As ListViewItem = ListView1.Items(x)
                 ' Preselects the file last picked in OpenFileDialog1 (exact, case-sensitive
-                ' match), otherwise the first item. MultiSelect is off, so a later match replaces
-                ' the selection of item 0.
-                If Button1.Text & "\" & lvi.Text = OpenFileDialog1.FileName Then
+                ' match, "\" and "/" alike), otherwise the first item. MultiSelect is off, so a
+                ' later match replaces the selection of item 0.
+                If (Button1.Text & "\" & lvi.Text).Replace("/", "\") = OpenFileDialog1.FileName.Replace("/", "\") Then
                     ListView1.Items(x).Selected = True
                 ElseIf ListView1.SelectedItems.Count = 0 Then
                     ListView1.Items(0).Selected = True

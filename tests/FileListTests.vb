@@ -29,18 +29,25 @@ Public Class FileListTests
         Assert.Equal(3, Form.ListView1.Items.Count)
     End Sub
 
-    ''' <summary>A folder "other" holding c.plt.</summary>
+    Private ReadOnly OtherNames As String() = {"a.plt", "b.hpgl", "c.plt", "D2.plt", "fake.plt"}
+
+    ''' <summary>A folder "other" holding the plot files OtherNames.</summary>
     Private Function OtherFolder() As String
         Dim other As String = Path.Combine(Dir, "other")
         Directory.CreateDirectory(other)
-        WritePlot(Path.Combine(other, "c.plt"), A1Page)
+        For Each name As String In OtherNames
+            WritePlot(Path.Combine(other, name), A1Page)
+        Next
         Return other
     End Function
 
-    Private Sub ClickFolderButtonAndSee(ByVal other As String)
+    ''' <summary>The click refills the list: rows in name order, the given row selected and previewed.</summary>
+    Private Sub ClickFolderButtonAndSee(ByVal other As String, ByVal selected As String)
         Form.Button1.PerformClick()
         Assert.Equal(other, Form.Button1.Text)
-        Assert.Equal("c.plt", Form.ListView1.Items(0).Text)
+        Assert.Equal(OtherNames, Form.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+        Assert.Equal(selected, Form.ListView1.SelectedItems(0).Text)
+        Assert.Equal(selected, Form.Label3.Text)
     End Sub
 
     <Fact>
@@ -48,7 +55,7 @@ Public Class FileListTests
         Dim other As String = OtherFolder()
         Start()
         Answers.Enqueue(ChooseFile(Path.Combine(other, "c.plt")))
-        ClickFolderButtonAndSee(other)
+        ClickFolderButtonAndSee(other, "c.plt")
     End Sub
 
     <Fact>
@@ -61,7 +68,7 @@ Public Class FileListTests
                 Form.FolderBrowserDialog1.SelectedPath = other
                 d.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
             End Sub))
-        ClickFolderButtonAndSee(other)
+        ClickFolderButtonAndSee(other, "a.plt")
     End Sub
 
     <Fact>
