@@ -8,8 +8,9 @@ Partial Public Class Form1
         Dim strError As String = My.Resources.strUNEXPECTEDERROR & ": " & vbNewLine & e.Exception.Message.ToString()
         MsgBox(strError & vbNewLine & vbNewLine & My.Resources.strCONTACTSUPPORT & "!", MsgBoxStyle.Critical, Me.Text)
         ' The body carries the same error text plus user, OS and viewer version; a field still
-        ' Nothing joins in as an empty string, since & treats Nothing that way.
-        Call System.Diagnostics.Process.Start("mailto:support@vendor.example?subject=" & My.Resources.strSUPPORTREQUEST & " evdeRen PlotManager " & Version & "&body=" & strError & " :: ( " & USERNAME & ", " & Environment.OSVersion.ToString & ", Viewer " & ViewerVersion & " )")
+        ' Nothing joins in as an empty string, since & treats Nothing that way. Subject and body
+        ' are percent-encoded, so an &, ?, % or line break in them stays part of the text.
+        Call System.Diagnostics.Process.Start("mailto:support@vendor.example?subject=" & Uri.EscapeDataString(My.Resources.strSUPPORTREQUEST & " evdeRen PlotManager " & Version) & "&body=" & Uri.EscapeDataString(strError & " :: ( " & USERNAME & ", " & Environment.OSVersion.ToString & ", Viewer " & ViewerVersion & " )"))
     End Sub
 
     Private Sub NUD_GotFocusSelection(ByVal sender As Object, ByVal e As EventArgs) Handles NumericUpDown1.GotFocus, _

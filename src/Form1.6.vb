@@ -413,9 +413,10 @@ Partial Public Class Form1
             Process.Start("http://www." & LCase(ProgName) & ".vendor.example")
         End If
         If mnuitem Is SupportToolStripMenuItem Then ' Support
-            ' The mail body carries the user name, OS version and viewer version.
-            Process.Start("mailto:info@vendor.example?subject=" & My.Resources.strSUPPORTREQUEST & " evdeRen PlotManager " & Version _
-            & "&body=( " & USERNAME & ", " & Environment.OSVersion.ToString & ", Viewer " & ViewerVersion & " )")
+            ' The mail body carries the user name, OS version and viewer version; subject and body
+            ' are percent-encoded, as in GeneralErrorHandler.
+            Process.Start("mailto:info@vendor.example?subject=" & Uri.EscapeDataString(My.Resources.strSUPPORTREQUEST & " evdeRen PlotManager " & Version) _
+            & "&body=" & Uri.EscapeDataString("( " & USERNAME & ", " & Environment.OSVersion.ToString & ", Viewer " & ViewerVersion & " )"))
         End If
         If mnuitem Is UpdateToolStripMenuItem Then '   Update
             Dim nIsCurrentVersionCheck As Integer

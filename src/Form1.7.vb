@@ -272,6 +272,7 @@ Partial Public Class Form1
                         ' already been sent, and no record is written.
                         If Not exists.Exists Then
                             Call MsgBox(My.Resources.strFILENOTFOUND & ":  '" & mFile & "'!", MsgBoxStyle.Exclamation, Text)
+                            ToolStripProgressBar1.Visible = False
                             Call ListView1_Fill()
                             Exit Sub
                         End If
@@ -486,12 +487,13 @@ Partial Public Class Form1
                                 "</div></td><td class=field_r><div align=right>" & Me.ListView1.Items(mSelect).SubItems(3).Text.ToString & "</div></td></tr>")
 
                             Next
+                            AxScviewer3.CloseFile()
                         End If
                     Next
                     mSw.WriteLine("<tr><td colspan=7 height=10>&nbsp;</td></tr>")
                     mSw.WriteLine("<tr><td class=head_l colspan=5><div align=right>" & My.Resources.strTOTAL & ":</div></td>")
                     mSw.WriteLine("<td class=head_r><div align=right>" & Format(mArea, "#,##0.00") & "</div></td>")
-                    mSw.WriteLine("<td class=head_r><div align=right>" & mTotalCopies & "</div></td><tr>")
+                    mSw.WriteLine("<td class=head_r><div align=right>" & mTotalCopies & "</div></td></tr>")
                     mSw.WriteLine("<tr><td colspan=7 height=10>" & My.Resources.strCREATED & " " & "evdeRen PlotManager " & Version & "</td></tr>")
                     mSw.WriteLine("</table>")
                     mSw.WriteLine("</body>")

@@ -171,8 +171,8 @@ Partial Public Class Form1
         ' lower case.
         strCMDLine = LCase(strCMDLine)
 
-        ' Any runtime error from here on ends at ErrorMessage, including failed CDbl or CInt, a
-        ' bad Mid or Substring, or CreateDirectory. The form then closes.
+        ' Any runtime error from here on ends at ErrorMessage, including failed Double.Parse or
+        ' CInt, a bad Mid or Substring, or CreateDirectory. The form then closes.
         On Error GoTo ErrorMessage
 
         Dim strFileLoad As String
@@ -253,7 +253,7 @@ Partial Public Class Form1
             strDummy = Trim(strDummy)
             ' The border is given in percent. Example: /s(5) becomes 0.05, and without /s the
             ' border is 1. Zero or negative values are rejected.
-            dblEmptyBorder = CDbl(Replace(strDummy, ".", ",")) / 100
+            dblEmptyBorder = Double.Parse(Replace(strDummy, ",", "."), Globalization.CultureInfo.InvariantCulture) / 100
             If dblEmptyBorder <= 0 Then GoTo ErrorMessage
         Else
             dblEmptyBorder = 1
@@ -265,7 +265,7 @@ Partial Public Class Form1
             strDummy = Mid(strCMDLine, strCMDLine.IndexOf("/r") + 4)
             strDummy = Mid(strDummy, 1, strDummy.IndexOf(")"))
             strDummy = Trim(strDummy)
-            dblRotation = CDbl(Replace(strDummy, ".", ","))
+            dblRotation = Double.Parse(Replace(strDummy, ",", "."), Globalization.CultureInfo.InvariantCulture)
             ' Any value from 0 to 270 inclusive is accepted, not only multiples of 90.
             If dblRotation < 0 Or dblRotation > 270 Then GoTo ErrorMessage
         Else
@@ -299,7 +299,7 @@ Partial Public Class Form1
         End If
 
         ' The current pen settings path is saved so that a /p override lasts only for this run. It
-        ' is written back at EnforceResolution.
+        ' is written back at EnforceResolution, and at ErrorMessage once /p has been read.
         objDummy = My.Settings.PersonalPenSettingsCurrent
 
         'Get Setpen file
@@ -451,6 +451,7 @@ EnforceResolution:
         Exit Sub
 
 ErrorMessage:   ' Called when errors occur.
+        If strSetPenFile IsNot Nothing Then My.Settings.PersonalPenSettingsCurrent = objDummy
         MsgBox(My.Resources.strCOMMANDLINEERROR & "!", MsgBoxStyle.Critical, Text)
         Close()
 
@@ -545,8 +546,8 @@ ErrorMessage:   ' Called when errors occur.
         Dim strPenFile As String = My.Settings.PersonalPenSettingsCurrent
         Dim intVersion As Integer
 
+        Dim Reader As XmlReader = Nothing
         Try
-            Dim Reader As XmlReader
             Reader = Xml.XmlReader.Create(strPenFile)
             If Reader.ReadToFollowing("iPM_PersonalPenSettings") Then
                 Reader.ReadToFollowing("Version")
@@ -570,6 +571,7 @@ ErrorMessage:   ' Called when errors occur.
             Reader.Close()
             Return True
         Catch
+            If Reader IsNot Nothing Then Reader.Close()
             MsgBox(My.Resources.strFILENOTFOUND & ": '" & strPenFile & "'!", MsgBoxStyle.Exclamation, My.Resources.strPERSONALPENSETTINGS)
             LoadPenSetFile()
             Return False

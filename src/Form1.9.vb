@@ -12,8 +12,9 @@ Partial Public Class Form1
 
     Sub UsePenTable()
         Dim PenSettingsCurrent As String = My.Settings.PersonalPenSettingsCurrent
+        Dim XmlRead As XmlReader = Nothing
         Try
-            Dim XmlRead As XmlReader = XmlReader.Create(PenSettingsCurrent)
+            XmlRead = XmlReader.Create(PenSettingsCurrent)
             Dim Pen As Integer = 0
             Do
                 ' Each pass reads one pen's Number, Width, Color, Style and State in that order.
@@ -41,6 +42,8 @@ Partial Public Class Form1
             Loop Until Pen > 255
             XmlRead.Close()
         Catch
+            If XmlRead IsNot Nothing Then XmlRead.Close()
+            MsgBox(My.Resources.strNOTAVALIDPENSETTINGSFILE & ": '" & PenSettingsCurrent & "'!", MsgBoxStyle.Exclamation, My.Resources.strPERSONALPENSETTINGS)
         End Try
     End Sub
 
