@@ -196,7 +196,7 @@ Partial Public Class Form1
     ''' {"b","a"}. Keys use the default comparer, so for strings "C:\A" and "c:\a" both stay; a
     ''' Nothing element makes the Dictionary throw.
     ''' </summary>
-    Public Function DeleteDoublicates(Of Type)(ByVal oList As List(Of Type)) As List(Of Type)
+    Public Function DeleteDuplicates(Of Type)(ByVal oList As List(Of Type)) As List(Of Type)
 
         Dim oListNew As New List(Of Type)
 
@@ -224,7 +224,7 @@ Partial Public Class Form1
             Case MsgBoxResult.Yes
                 ' FavRead appends to FolderList without clearing it and adds new menu items, so
                 ' FavClear must run first; the duplicate paths FavRead adds are removed by its own
-                ' sort and DeleteDoublicates.
+                ' sort and DeleteDuplicates.
                 If FolderList.IndexOf(Button1.Text) = -1 Then
                     FavClear()
                     FolderList.Add(Button1.Text)
@@ -300,7 +300,7 @@ Partial Public Class Form1
             End While
             reader.Close()
             FolderList.Sort()
-            FolderList = DeleteDoublicates(FolderList)
+            FolderList = DeleteDuplicates(FolderList)
             For i = 0 To FolderList.Count - 1
                 ' The item text is the full folder path, and newFav_Click reads it back through
                 ' sender.ToString, so the text must stay exactly the path.
@@ -337,7 +337,7 @@ Partial Public Class Form1
         'Favoriten speichern
         If FolderList.Count > 0 Then 'save to file when more than zero items
             FolderList.Sort()
-            FolderList = DeleteDoublicates(FolderList)
+            FolderList = DeleteDuplicates(FolderList)
             Dim xmlSettings As New System.Xml.XmlWriterSettings()
             xmlSettings.Indent = True
             ' XmlWriter.Create overwrites an existing favorites.xml.
@@ -478,7 +478,7 @@ Partial Public Class Form1
 
         'Selektiertes File öffnen
         Dim fi As IO.FileInfo
-        Dim C As Integer = 0
+        Dim nPlotFiles As Integer = 0
 
         If My.Settings.OnlyShowPlotFiles = False Then
 
@@ -514,8 +514,8 @@ Partial Public Class Form1
                     lvi.SubItems.Add("0")
                     lvi.SubItems.Add(My.Resources.strNO)
                     lvi.ImageIndex = 3
-                    ' C counts plot files only; non-plot files are listed but not counted.
-                    C = C + 1
+                    ' nPlotFiles counts plot files only; non-plot files are listed but not counted.
+                    nPlotFiles = nPlotFiles + 1
                 Else
                     lvi.SubItems.Add("-")
                     lvi.SubItems.Add("-")
@@ -552,7 +552,7 @@ Partial Public Class Form1
                 lvi.SubItems.Add("0")
                 lvi.SubItems.Add(My.Resources.strNO)
                 lvi.ImageIndex = 3
-                C = C + 1
+                nPlotFiles = nPlotFiles + 1
                 lvi.Tag = fi
 
                 'Array weiterzählen
@@ -611,8 +611,8 @@ Partial Public Class Form1
         ToolStripProgressBar1.Visible = False
 
         'Initialisierung Status-PlotFile-Count
-        Label12.Text = C.ToString
-        Label20.Text = C.ToString
+        Label12.Text = nPlotFiles.ToString
+        Label20.Text = nPlotFiles.ToString
 
         'Initialisierung der PM / PC Infos
         DateienZaehlenPM()
@@ -656,18 +656,18 @@ Partial Public Class Form1
         ' number.
         Try
             If Not ListView1.SelectedItems.Item(0).SubItems(3).Text = "-" Then
-                Dim Z As Integer = CInt(ListView1.SelectedItems.Item(0).SubItems(3).Text.ToString)
+                Dim nCopies As Integer = CInt(ListView1.SelectedItems.Item(0).SubItems(3).Text.ToString)
                 ' Copies stay between 0 and NumericUpDown2.Maximum; the cell and NumericUpDown2
                 ' are kept equal.
-                If e.KeyCode = Keys.Left And Z > 0 Then
-                    Z = Z - 1
-                    ListView1.SelectedItems.Item(0).SubItems(3).Text = Z.ToString
-                    NumericUpDown2.Value = Z
+                If e.KeyCode = Keys.Left And nCopies > 0 Then
+                    nCopies = nCopies - 1
+                    ListView1.SelectedItems.Item(0).SubItems(3).Text = nCopies.ToString
+                    NumericUpDown2.Value = nCopies
                 End If
-                If e.KeyCode = Keys.Right And Z < NumericUpDown2.Maximum Then
-                    Z = Z + 1
-                    ListView1.SelectedItems.Item(0).SubItems(3).Text = Z.ToString
-                    NumericUpDown2.Value = Z
+                If e.KeyCode = Keys.Right And nCopies < NumericUpDown2.Maximum Then
+                    nCopies = nCopies + 1
+                    ListView1.SelectedItems.Item(0).SubItems(3).Text = nCopies.ToString
+                    NumericUpDown2.Value = nCopies
                 End If
                 If e.KeyCode = Keys.Space Then
                     ' Any text other than strNO is switched to strNO.

@@ -15,18 +15,19 @@ Partial Public Class Form1
             ToolStripProgressBar1.Maximum = Label24.Text.ToString
         End If
 
-        ' ComboBox2 entries are read by position. Example "1 pdf - A4 (x)": " - " is at 0-based
-        ' index 5, so Mid starts at 1-based 9 with length 10 - 5 - 3 = 2, giving "A4", which
-        ' becomes "a4". Without " - " or " (" the length goes negative and Mid throws.
-        Dim strFrameBorder As String = Mid(ComboBox2.Text, ComboBox2.Text.IndexOf(" - ") + 4, ComboBox2.Text.IndexOf(" (") - ComboBox2.Text.IndexOf(" - ") - 3)
-        strFrameBorder = LCase(strFrameBorder)
-        ' Characters 3 to 5 of the entry, trimmed, become the output extension ("pdf" in the
+        ' ComboBox2 entries are read by position. Example "*.tif - TIFF (Tagged Image File Format)":
+        ' " - " is at 0-based index 5, so Mid starts at 1-based 9 with length 12 - 5 - 3 = 4,
+        ' giving "TIFF", which becomes "tiff". Without " - " or " (" the length goes negative and
+        ' Mid throws.
+        Dim strFormat As String = Mid(ComboBox2.Text, ComboBox2.Text.IndexOf(" - ") + 4, ComboBox2.Text.IndexOf(" (") - ComboBox2.Text.IndexOf(" - ") - 3)
+        strFormat = LCase(strFormat)
+        ' Characters 3 to 5 of the entry, trimmed, become the output extension ("tif" in the
         ' example above).
         Dim strFileFormat As String = Mid(ComboBox2.Text, 3, 3)
         strFileFormat = Trim(strFileFormat)
 
-        Dim dblEmptyBorder As Double
-        dblEmptyBorder = NumericUpDown5.Value / 100
+        Dim dblScale As Double
+        dblScale = NumericUpDown5.Value / 100
 
         Dim intColorDepth As Integer
         Dim intResolution As Integer
@@ -84,10 +85,10 @@ Partial Public Class Form1
                     Try
                         ' Errors here are swallowed. A failed folder shows up later as the "could
                         ' not be created" message.
-                        System.IO.Directory.CreateDirectory(Button1.Text & "\" & strFrameBorder)
+                        System.IO.Directory.CreateDirectory(Button1.Text & "\" & strFormat)
                     Catch
                     End Try
-                    strSaveFile = Button1.Text & "\" & strFrameBorder & "\" & strFileNameWOExt & "." & strFileFormat
+                    strSaveFile = Button1.Text & "\" & strFormat & "\" & strFileNameWOExt & "." & strFileFormat
                 Else
                     strSaveFile = Button1.Text & "\" & strFileNameWOExt & "." & strFileFormat
                 End If
@@ -121,30 +122,30 @@ Partial Public Class Form1
 
                 Dim FI_SaveFileFirst As System.IO.FileInfo = New System.IO.FileInfo(strSaveFile)
                 Dim strTimeOld As String = FI_SaveFileFirst.LastWriteTime.ToString
-                Dim duplicate As Boolean = True
+                Dim FileHasChanged As Boolean = True
 
 
                 If Not FI_SaveFileFirst.Exists() Then
                     ' The lowercased text between " - " and " (" is passed in the argument slot
                     ' where CMDLine_Converter passes the format name. With CheckBox4 it also names
                     ' the output subfolder.
-                    AxScviewer3.Export(strSaveFile, strFrameBorder, dblEmptyBorder, intColorDepth, intResolution)
+                    AxScviewer3.Export(strSaveFile, strFormat, dblScale, intColorDepth, intResolution)
                 Else
                     Select Case MsgBox(My.Resources.strFILEALREADYEXISTS & ": '" + strSaveFile + "'. " + My.Resources.strOVERWRITE + "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Text)
                         Case MsgBoxResult.Yes
-                            AxScviewer3.Export(strSaveFile, strFrameBorder, dblEmptyBorder, intColorDepth, intResolution)
+                            AxScviewer3.Export(strSaveFile, strFormat, dblScale, intColorDepth, intResolution)
                         Case Else
-                            duplicate = False
+                            FileHasChanged = False
                     End Select
                 End If
 
                 ' A fresh FileInfo is needed because FileInfo caches its data on first access, so
                 ' FI_SaveFileFirst would still report the old time. An unchanged write time is the
-                ' only sign that Export wrote nothing. duplicate is False when the user declined
+                ' only sign that Export wrote nothing. FileHasChanged is False when the user declined
                 ' the overwrite, which suppresses the message.
                 Dim FI_SaveFileSecond As System.IO.FileInfo = New System.IO.FileInfo(strSaveFile)
                 Dim strTimeNew As String = FI_SaveFileSecond.LastWriteTime.ToString
-                If (duplicate = True) And (strTimeOld = strTimeNew) Then
+                If (FileHasChanged = True) And (strTimeOld = strTimeNew) Then
                     MsgBox(My.Resources.strPLOTCONVERTER & ": " & My.Resources.strFILEACCESSDENIED & "!" + vbCrLf + vbCrLf + "'" & strSaveFile & "' " & My.Resources.strCOULDNOTBECREATED & "!", MsgBoxStyle.Exclamation, Text)
                 End If
 
@@ -158,7 +159,7 @@ Partial Public Class Form1
                 ListView1_Fill()
         End Select
         If CheckBox5.Checked = True And CheckBox4.Checked = True Then
-            Process.Start(Button1.Text & "\" & strFrameBorder)
+            Process.Start(Button1.Text & "\" & strFormat)
         End If
         If CheckBox5.Checked = True And CheckBox4.Checked = False Then
             Process.Start(Button1.Text)
@@ -179,12 +180,12 @@ Partial Public Class Form1
         Dim strFileNameOnly As String
         Dim strFolder As String
         Dim dblRotation As Double
-        Dim dblEmptyBorder As Double
+        Dim dblScale As Double
         Dim intColorDepth As Integer
         Dim intResolution As Integer
-        Dim intDummy As Integer
-        Dim objDummy As Object
-        Dim strDummy As String
+        Dim intIndex As Integer
+        Dim strPenSettingsCurrent As String
+        Dim strValue As String
         Dim strFormats() As String
         Dim strTemp As String
         Dim FileExtension As String
@@ -197,7 +198,7 @@ Partial Public Class Form1
 
         Dim strSetPenFile As String = Nothing
 
-        intDummy = 0
+        intIndex = 0
 
         'Load file
         strTemp = Mid(strCMDLine, 1, strCMDLine.IndexOf("/") - 1)
@@ -214,58 +215,58 @@ Partial Public Class Form1
             GoTo ErrorMessage
         End If
 
-        strDummy = Nothing
+        strValue = Nothing
         ' Switches have the form "/x(value)". For "/e" at 0-based index i, the value starts at
         ' 1-based i + 4, right after "(". Example "/e(pdf,png)" gives "pdf,png". A missing ")"
         ' makes the next Mid length -1, which raises an error.
-        strDummy = Mid(strCMDLine, strCMDLine.IndexOf("/e") + 4)
-        strDummy = Mid(strDummy, 1, strDummy.IndexOf(")"))
-        strDummy = Trim(strDummy)
+        strValue = Mid(strCMDLine, strCMDLine.IndexOf("/e") + 4)
+        strValue = Mid(strValue, 1, strValue.IndexOf(")"))
+        strValue = Trim(strValue)
 
         'split format
-        strFormats = Split(strDummy, ",")
-        For intDummy = 0 To UBound(strFormats)
+        strFormats = Split(strValue, ",")
+        For intIndex = 0 To UBound(strFormats)
             'remove spaces before and after format type, then check for supported format
-            strFormats(intDummy) = Trim(strFormats(intDummy))
+            strFormats(intIndex) = Trim(strFormats(intIndex))
             ' A single unknown format rejects the whole command before any file is loaded or
             ' exported.
-            If strFormats(intDummy) <> "bmp" And _
-            strFormats(intDummy) <> "cals" And _
-            strFormats(intDummy) <> "cgm" And _
-            strFormats(intDummy) <> "dwf" And _
-            strFormats(intDummy) <> "emf" And _
-            strFormats(intDummy) <> "gbr" And _
-            strFormats(intDummy) <> "jpeg" And _
-            strFormats(intDummy) <> "pcx" And _
-            strFormats(intDummy) <> "pdf" And _
-            strFormats(intDummy) <> "pdfraster" And _
-            strFormats(intDummy) <> "png" And _
-            strFormats(intDummy) <> "ps" And _
-            strFormats(intDummy) <> "tiff" And _
-            strFormats(intDummy) <> "wmf" Then GoTo ErrorMessage
+            If strFormats(intIndex) <> "bmp" And _
+            strFormats(intIndex) <> "cals" And _
+            strFormats(intIndex) <> "cgm" And _
+            strFormats(intIndex) <> "dwf" And _
+            strFormats(intIndex) <> "emf" And _
+            strFormats(intIndex) <> "gbr" And _
+            strFormats(intIndex) <> "jpeg" And _
+            strFormats(intIndex) <> "pcx" And _
+            strFormats(intIndex) <> "pdf" And _
+            strFormats(intIndex) <> "pdfraster" And _
+            strFormats(intIndex) <> "png" And _
+            strFormats(intIndex) <> "ps" And _
+            strFormats(intIndex) <> "tiff" And _
+            strFormats(intIndex) <> "wmf" Then GoTo ErrorMessage
         Next
 
-        'Get border, check if valid
+        'Get scale, check if valid
         If strCMDLine.IndexOf("/s") > -1 Then
-            strDummy = Nothing
-            strDummy = Mid(strCMDLine, strCMDLine.IndexOf("/s") + 4)
-            strDummy = Mid(strDummy, 1, strDummy.IndexOf(")"))
-            strDummy = Trim(strDummy)
-            ' The border is given in percent. Example: /s(5) becomes 0.05, and without /s the
-            ' border is 1. Zero or negative values are rejected.
-            dblEmptyBorder = Double.Parse(Replace(strDummy, ",", "."), Globalization.CultureInfo.InvariantCulture) / 100
-            If dblEmptyBorder <= 0 Then GoTo ErrorMessage
+            strValue = Nothing
+            strValue = Mid(strCMDLine, strCMDLine.IndexOf("/s") + 4)
+            strValue = Mid(strValue, 1, strValue.IndexOf(")"))
+            strValue = Trim(strValue)
+            ' The scale is given in percent. Example: /s(5) becomes 0.05, and without /s the
+            ' scale is 1. Zero or negative values are rejected.
+            dblScale = Double.Parse(Replace(strValue, ",", "."), Globalization.CultureInfo.InvariantCulture) / 100
+            If dblScale <= 0 Then GoTo ErrorMessage
         Else
-            dblEmptyBorder = 1
+            dblScale = 1
         End If
 
         'Get rotation, check if valid
         If strCMDLine.IndexOf("/r") > -1 Then
-            strDummy = Nothing
-            strDummy = Mid(strCMDLine, strCMDLine.IndexOf("/r") + 4)
-            strDummy = Mid(strDummy, 1, strDummy.IndexOf(")"))
-            strDummy = Trim(strDummy)
-            dblRotation = Double.Parse(Replace(strDummy, ",", "."), Globalization.CultureInfo.InvariantCulture)
+            strValue = Nothing
+            strValue = Mid(strCMDLine, strCMDLine.IndexOf("/r") + 4)
+            strValue = Mid(strValue, 1, strValue.IndexOf(")"))
+            strValue = Trim(strValue)
+            dblRotation = Double.Parse(Replace(strValue, ",", "."), Globalization.CultureInfo.InvariantCulture)
             ' Any value from 0 to 270 inclusive is accepted, not only multiples of 90.
             If dblRotation < 0 Or dblRotation > 270 Then GoTo ErrorMessage
         Else
@@ -274,11 +275,11 @@ Partial Public Class Form1
 
         'Get color depth, check if valid
         If strCMDLine.IndexOf("/b") > -1 Then
-            strDummy = Nothing
-            strDummy = Mid(strCMDLine, strCMDLine.IndexOf("/b") + 4)
-            strDummy = Mid(strDummy, 1, strDummy.IndexOf(")"))
-            strDummy = Trim(strDummy)
-            intColorDepth = CInt(strDummy)
+            strValue = Nothing
+            strValue = Mid(strCMDLine, strCMDLine.IndexOf("/b") + 4)
+            strValue = Mid(strValue, 1, strValue.IndexOf(")"))
+            strValue = Trim(strValue)
+            intColorDepth = CInt(strValue)
             ' These accepted values match the choices mapped from ComboBox3 and ComboBox4 in
             ' Button7_Click.
             If intColorDepth <> 8 And intColorDepth <> 24 Then GoTo ErrorMessage
@@ -288,29 +289,29 @@ Partial Public Class Form1
 
         'Get resolution, check if valid
         If strCMDLine.IndexOf("/d") > -1 Then
-            strDummy = Nothing
-            strDummy = Mid(strCMDLine, strCMDLine.IndexOf("/d") + 4)
-            strDummy = Mid(strDummy, 1, strDummy.IndexOf(")"))
-            strDummy = Trim(strDummy)
-            intResolution = CInt(strDummy)
+            strValue = Nothing
+            strValue = Mid(strCMDLine, strCMDLine.IndexOf("/d") + 4)
+            strValue = Mid(strValue, 1, strValue.IndexOf(")"))
+            strValue = Trim(strValue)
+            intResolution = CInt(strValue)
             If intResolution <> 75 And intResolution <> 150 And intResolution <> 300 And intResolution <> 600 Then GoTo ErrorMessage
         Else
             intResolution = 300
         End If
 
         ' The current pen settings path is saved so that a /p override lasts only for this run. It
-        ' is written back at EnforceResolution, and at ErrorMessage once /p has been read.
-        objDummy = My.Settings.PersonalPenSettingsCurrent
+        ' is written back at RestorePenSettings, and at ErrorMessage once /p has been read.
+        strPenSettingsCurrent = My.Settings.PersonalPenSettingsCurrent
 
         'Get Setpen file
         If strCMDLine.IndexOf("/p") > -1 Then
-            strDummy = Nothing
-            strDummy = Mid(strCMDLine, strCMDLine.IndexOf("/p") + 4)
-            strDummy = Mid(strDummy, 1, strDummy.IndexOf(")"))
-            strDummy = Replace(strDummy, Chr(34), "")
-            strDummy = Trim(strDummy)
+            strValue = Nothing
+            strValue = Mid(strCMDLine, strCMDLine.IndexOf("/p") + 4)
+            strValue = Mid(strValue, 1, strValue.IndexOf(")"))
+            strValue = Replace(strValue, Chr(34), "")
+            strValue = Trim(strValue)
 
-            strSetPenFile = strDummy
+            strSetPenFile = strValue
             Dim FI_PenSetFile As System.IO.FileInfo = New System.IO.FileInfo(strSetPenFile)
 
             ' /p both turns the pen table on and points PersonalPenSettingsCurrent at the file,
@@ -347,8 +348,8 @@ Partial Public Class Form1
                 UsePenTable()
             End If
         Else
-            For intDummy = 0 To 255
-                AxScviewer3.SetPenState(intDummy, 1)
+            For intIndex = 0 To 255
+                AxScviewer3.SetPenState(intIndex, 1)
             Next
         End If
 
@@ -365,13 +366,13 @@ Partial Public Class Form1
             AxScviewer3.Monochrome = False
         End If
 
-        For intDummy = 0 To UBound(strFormats)
+        For intIndex = 0 To UBound(strFormats)
             strFileName = strFileNameOnly
             FileExtension = Nothing
             ' "pdf" and "pdfraster" both map to ".pdf". With /f they go into separate folders
             ' named after the format. Without /f the second one targets the same file and triggers
             ' the overwrite prompt.
-            Select Case strFormats(intDummy)
+            Select Case strFormats(intIndex)
                 Case "bmp"
                     FileExtension = "bmp"
                 Case "cals"
@@ -403,8 +404,8 @@ Partial Public Class Form1
             End Select
 
             If strCMDLine.IndexOf("/f") > -1 Then
-                System.IO.Directory.CreateDirectory(strFolder & "\" & strFormats(intDummy))
-                strFileName = strFolder & "\" & strFormats(intDummy) & "\" & strFileName & "." & FileExtension
+                System.IO.Directory.CreateDirectory(strFolder & "\" & strFormats(intIndex))
+                strFileName = strFolder & "\" & strFormats(intIndex) & "\" & strFileName & "." & FileExtension
             Else
                 strFileName = strFolder & "\" & strFileName & "." & FileExtension
             End If
@@ -414,11 +415,11 @@ Partial Public Class Form1
             FileHasChanged = True
 
             If Not FI_SaveFileNameFirst.Exists() Then
-                AxScviewer3.Export(strFileName, strFormats(intDummy), dblEmptyBorder, intColorDepth, intResolution)
+                AxScviewer3.Export(strFileName, strFormats(intIndex), dblScale, intColorDepth, intResolution)
             Else
                 Select Case MsgBox(My.Resources.strFILEALREADYEXISTS & ": '" + strFileName + "'. " + My.Resources.strOVERWRITE + "?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, Text)
                     Case MsgBoxResult.Yes
-                        AxScviewer3.Export(strFileName, strFormats(intDummy), dblEmptyBorder, intColorDepth, intResolution)
+                        AxScviewer3.Export(strFileName, strFormats(intIndex), dblScale, intColorDepth, intResolution)
                     Case Else
                         FileHasChanged = False
                 End Select
@@ -441,17 +442,17 @@ Partial Public Class Form1
         ' /n only skips the completion message. The pen setting is still restored and the form
         ' still closes.
         If strCMDLine.IndexOf("/n") > -1 Then
-            GoTo EnforceResolution
+            GoTo RestorePenSettings
         End If
         MsgBox(My.Resources.strPLOTCONVERTER & ": " & My.Resources.strCOMPLETED & "!", MsgBoxStyle.Information, Text)
 
-EnforceResolution:
-        My.Settings.PersonalPenSettingsCurrent = objDummy
+RestorePenSettings:
+        My.Settings.PersonalPenSettingsCurrent = strPenSettingsCurrent
         Close()
         Exit Sub
 
 ErrorMessage:   ' Called when errors occur.
-        If strSetPenFile IsNot Nothing Then My.Settings.PersonalPenSettingsCurrent = objDummy
+        If strSetPenFile IsNot Nothing Then My.Settings.PersonalPenSettingsCurrent = strPenSettingsCurrent
         MsgBox(My.Resources.strCOMMANDLINEERROR & "!", MsgBoxStyle.Critical, Text)
         Close()
 

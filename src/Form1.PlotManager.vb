@@ -42,8 +42,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub PlotViewer_LoadFile(ByVal PlotFile As String)
-        Dim mSelect As Integer
-        Dim mUseOriginalPens As Integer
+        Dim mPen As Integer
+        Dim mPage As Integer
 
         'Pruefen ob PLT Datei
         If CheckIfPlotFile(PlotFile) = True Then
@@ -88,10 +88,10 @@ Partial Public Class Form1
                 End If
             Else
                 'Original Penset laden
-                For mSelect = 0 To 255
+                For mPen = 0 To 255
                     ' Without personal pen settings every pen index 0 to 255 gets state 1 before
                     ' display.
-                    AxScviewer2.SetPenState(mSelect, 1)
+                    AxScviewer2.SetPenState(mPen, 1)
                 Next
             End If
 
@@ -100,8 +100,8 @@ Partial Public Class Form1
             If AxScviewer2.GetNumPages > 1 Then
                 'Drop-Down einblenden
                 ToolStripComboBox1.Visible = True
-                For mUseOriginalPens = 1 To AxScviewer2.GetNumPages
-                    ToolStripComboBox1.Items.Add(My.Resources.strPAGE & " " & mUseOriginalPens & "/" & AxScviewer2.GetNumPages)
+                For mPage = 1 To AxScviewer2.GetNumPages
+                    ToolStripComboBox1.Items.Add(My.Resources.strPAGE & " " & mPage & "/" & AxScviewer2.GetNumPages)
                 Next
                 ' Setting the index raises SelectedIndexChanged, which selects page 0 and reruns
                 ' rotation, zoom, TabSwitcher and RotationChecker; they run again at the end of
@@ -139,10 +139,10 @@ Partial Public Class Form1
             Catch
                 ' Only a failed start lands here: a file that exists is reported as unknown type,
                 ' while a missing one also refreshes the list.
-                Dim mExists As New IO.FileInfo(PlotFile)
+                Dim mFileInfo As New IO.FileInfo(PlotFile)
 
                 'Datei existiert
-                If mExists.Exists Then
+                If mFileInfo.Exists Then
                     MsgBox(My.Resources.strUNKNOWNFILETYPE & "!", MsgBoxStyle.Exclamation, Text)
                 Else
                     MsgBox(My.Resources.strFILENOTFOUND & ":  '" & PlotFile & "'!", MsgBoxStyle.Exclamation, Text)
@@ -198,12 +198,12 @@ Partial Public Class Form1
             MsgBox(My.Resources.strPLOTMANAGER & ": " & My.Resources.strNOFILESSELECTED & "!", MsgBoxStyle.Exclamation, Text)
         Else
             Dim PrinterExists As Boolean = False
-            Dim neuerDrucker As String
+            Dim strPrinter As String
 
             ' The name in ComboBox1 must match an installed printer name exactly, else nothing is
             ' sent.
-            For Each neuerDrucker In PrinterSettings.InstalledPrinters
-                If neuerDrucker = ComboBox1.Text Then
+            For Each strPrinter In PrinterSettings.InstalledPrinters
+                If strPrinter = ComboBox1.Text Then
                     PrinterExists = True
                 End If
             Next
@@ -217,7 +217,7 @@ Partial Public Class Form1
                 'Selection
                 Dim mSelect As Integer
                 'File Exist
-                Dim exists As IO.FileInfo
+                Dim mFileInfo As IO.FileInfo
                 'Copies
                 Dim mCopies As Integer
                 'Printer Land
@@ -267,10 +267,10 @@ Partial Public Class Form1
                     ' loop below, so both passes cover the same files.
                     If Me.ListView1.Items(mSelect).SubItems(3).Text.ToString <> "0" And Me.ListView1.Items(mSelect).SubItems(3).Text.ToString <> "-" Then
                         mFile = Button1.Text & "\" & Me.ListView1.Items(mSelect).Text
-                        exists = New IO.FileInfo(mFile)
+                        mFileInfo = New IO.FileInfo(mFile)
                         ' A missing file stops the whole run at this point: files before it have
                         ' already been sent, and no record is written.
-                        If Not exists.Exists Then
+                        If Not mFileInfo.Exists Then
                             Call MsgBox(My.Resources.strFILENOTFOUND & ":  '" & mFile & "'!", MsgBoxStyle.Exclamation, Text)
                             ToolStripProgressBar1.Visible = False
                             Call ListView1_Fill()
@@ -414,7 +414,7 @@ Partial Public Class Form1
                                 Dim mDrawingWidth As Long
                                 Dim mFormatPlot As String
                                 Dim mLandscapePortrait As String
-                                Dim mCostumizedFormat As String
+                                Dim mPaperFormat As String
                                 Dim mPlotArea As Double
                                 Dim mFormatAreaPlot As String
 
@@ -454,16 +454,16 @@ Partial Public Class Form1
                                     mLandscapePortrait = My.Resources.strLANDSCAPE
                                 End If
 
-                                mCostumizedFormat = Nothing
+                                mPaperFormat = Nothing
                                 mFormatPlot = Nothing
                                 mFormatAreaPlot = Nothing
 
                                 ' A zero in either paper side means the page carries no paper
                                 ' size, so the cell is flagged red instead of showing 0.
                                 If mPaperHeight <> 0 And mPaperWidth <> 0 Then
-                                    mCostumizedFormat = mPaperHeight & " x " & mPaperWidth
+                                    mPaperFormat = mPaperHeight & " x " & mPaperWidth
                                 Else
-                                    mCostumizedFormat = "<font color=""#FF0000"">" & My.Resources.strNOTDEFINED & "</font>"
+                                    mPaperFormat = "<font color=""#FF0000"">" & My.Resources.strNOTDEFINED & "</font>"
                                 End If
 
                                 ' A zero drawing side makes size, orientation and area
@@ -480,7 +480,7 @@ Partial Public Class Form1
 
                                 mSw.WriteLine("<tr><td class=field_l>" & Me.ListView1.Items(mSelect).Text & _
                                 "</td><td class=field_r><div align=right>" & mSelect2 + 1 & "/" & AxScviewer3.GetNumPages & _
-                                "</div></td><td class=field_r>" & mCostumizedFormat & _
+                                "</div></td><td class=field_r>" & mPaperFormat & _
                                 "</td><td class=field_r>" & mFormatPlot & _
                                 "</td><td class=field_r>" & mLandscapePortrait & _
                                 "</td><td class=field_r><div align=right>" & mFormatAreaPlot & _
