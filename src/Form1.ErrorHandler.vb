@@ -5,7 +5,7 @@ Partial Public Class Form1
 
     'this event handler deals with unexpected errors
     Private Sub GeneralErrorHandler(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
-        Dim strError As String = My.Resources.strUNEXPECTEDERROR & ": " & vbNewLine & e.Exception.Message.ToString()
+        Dim strError As String = My.Resources.strUNEXPECTEDERROR & ": " & vbNewLine & e.Exception.Message
         MsgBox(strError & vbNewLine & vbNewLine & My.Resources.strCONTACTSUPPORT & "!", MsgBoxStyle.Critical, Me.Text)
         ' The body carries the same error text plus user, OS and viewer version; a field still
         ' Nothing joins in as an empty string, since & treats Nothing that way. Subject and body

@@ -304,7 +304,7 @@ Partial Public Class Form1
             For i = 0 To FolderList.Count - 1
                 ' The item text is the full folder path, and newFav_Click reads it back through
                 ' sender.ToString, so the text must stay exactly the path.
-                Dim newFav As ToolStripMenuItem = M4ToolStripMenuItem.DropDownItems.Add(FolderList(i).ToString)
+                Dim newFav As ToolStripMenuItem = M4ToolStripMenuItem.DropDownItems.Add(FolderList(i))
                 AddHandler newFav.Click, AddressOf newFav_Click
             Next
         End If
@@ -348,7 +348,7 @@ Partial Public Class Form1
             For i = 0 To FolderList.Count - 1
                 With xmlWriter
                     .WriteStartElement("Favorite")
-                    .WriteElementString("Folder", FolderList(i).ToString)
+                    .WriteElementString("Folder", FolderList(i))
                     .WriteEndElement()
                 End With
             Next
@@ -656,7 +656,7 @@ Partial Public Class Form1
         ' number.
         Try
             If Not ListView1.SelectedItems.Item(0).SubItems(3).Text = "-" Then
-                Dim nCopies As Integer = CInt(ListView1.SelectedItems.Item(0).SubItems(3).Text.ToString)
+                Dim nCopies As Integer = CInt(ListView1.SelectedItems.Item(0).SubItems(3).Text)
                 ' Copies stay between 0 and NumericUpDown2.Maximum; the cell and NumericUpDown2
                 ' are kept equal.
                 If e.KeyCode = Keys.Left And nCopies > 0 Then

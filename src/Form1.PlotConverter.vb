@@ -5,14 +5,14 @@ Partial Public Class Form1
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
         ' Label24 holds the selected-file count as text. CInt throws if it is not numeric.
-        If CInt(Label24.Text.ToString) < 1 Then
+        If CInt(Label24.Text) < 1 Then
             MsgBox(My.Resources.strPLOTCONVERTER & ": " & My.Resources.strNOFILESSELECTED & "!", MsgBoxStyle.Exclamation, Text)
             Exit Sub
         Else
             ToolStripProgressBar1.Visible = True
             ToolStripProgressBar1.Value = 0
             ToolStripProgressBar1.Minimum = 0
-            ToolStripProgressBar1.Maximum = Label24.Text.ToString
+            ToolStripProgressBar1.Maximum = Label24.Text
         End If
 
         ' ComboBox2 entries are read by position. Example "*.tif - TIFF (Tagged Image File Format)":
@@ -60,7 +60,7 @@ Partial Public Class Form1
             Dim strSaveFile As String = Nothing
             Dim strFileNameWOExt As String
 
-            If ListView1.Items(x).SubItems(4).Text.ToString = My.Resources.strYES Then
+            If ListView1.Items(x).SubItems(4).Text = My.Resources.strYES Then
                 strLoadFile = Button1.Text & "\" & ListView1.Items(x).Text
                 Dim FI_LoadFile As System.IO.FileInfo = New System.IO.FileInfo(strLoadFile)
 
@@ -187,7 +187,6 @@ Partial Public Class Form1
         Dim strPenSettingsCurrent As String
         Dim strValue As String
         Dim strFormats() As String
-        Dim strTemp As String
         Dim FileExtension As String
         Dim strFileName As String
         Dim FileHasChanged As Boolean
@@ -198,24 +197,21 @@ Partial Public Class Form1
 
         Dim strSetPenFile As String = Nothing
 
-        intIndex = 0
-
         'Load file
-        strTemp = Mid(strCMDLine, 1, strCMDLine.IndexOf("/") - 1)
+        strFileLoad = Mid(strCMDLine, 1, strCMDLine.IndexOf("/") - 1)
         'remove quotes
-        strTemp = Replace(strTemp, Chr(34), "")
-        ' strTemp is everything before the first "/", minus the character just before it. Example:
-        ' "c:\a.plt /e(pdf)" has "/" at index 9, so Mid takes 8 characters, "c:\a.plt". With no
-        ' "/" the length is -2, Mid throws and control goes to ErrorMessage.
-        strTemp = Trim(strTemp)
+        strFileLoad = Replace(strFileLoad, Chr(34), "")
+        ' strFileLoad is everything before the first "/", minus the character just before it.
+        ' Example: "c:\a.plt /e(pdf)" has "/" at index 9, so Mid takes 8 characters, "c:\a.plt".
+        ' With no "/" the length is -2, Mid throws and control goes to ErrorMessage.
+        strFileLoad = Trim(strFileLoad)
 
-        If CheckIfPlotFile(strTemp) = True Then
+        If CheckIfPlotFile(strFileLoad) = True Then
             If strCMDLine.IndexOf("/e") <= -1 Then GoTo ErrorMessage
         Else
             GoTo ErrorMessage
         End If
 
-        strValue = Nothing
         ' Switches have the form "/x(value)". For "/e" at 0-based index i, the value starts at
         ' 1-based i + 4, right after "(". Example "/e(pdf,png)" gives "pdf,png". A missing ")"
         ' makes the next Mid length -1, which raises an error.
@@ -248,7 +244,6 @@ Partial Public Class Form1
 
         'Get scale, check if valid
         If strCMDLine.IndexOf("/s") > -1 Then
-            strValue = Nothing
             strValue = Mid(strCMDLine, strCMDLine.IndexOf("/s") + 4)
             strValue = Mid(strValue, 1, strValue.IndexOf(")"))
             strValue = Trim(strValue)
@@ -262,7 +257,6 @@ Partial Public Class Form1
 
         'Get rotation, check if valid
         If strCMDLine.IndexOf("/r") > -1 Then
-            strValue = Nothing
             strValue = Mid(strCMDLine, strCMDLine.IndexOf("/r") + 4)
             strValue = Mid(strValue, 1, strValue.IndexOf(")"))
             strValue = Trim(strValue)
@@ -275,7 +269,6 @@ Partial Public Class Form1
 
         'Get color depth, check if valid
         If strCMDLine.IndexOf("/b") > -1 Then
-            strValue = Nothing
             strValue = Mid(strCMDLine, strCMDLine.IndexOf("/b") + 4)
             strValue = Mid(strValue, 1, strValue.IndexOf(")"))
             strValue = Trim(strValue)
@@ -289,7 +282,6 @@ Partial Public Class Form1
 
         'Get resolution, check if valid
         If strCMDLine.IndexOf("/d") > -1 Then
-            strValue = Nothing
             strValue = Mid(strCMDLine, strCMDLine.IndexOf("/d") + 4)
             strValue = Mid(strValue, 1, strValue.IndexOf(")"))
             strValue = Trim(strValue)
@@ -305,7 +297,6 @@ Partial Public Class Form1
 
         'Get Setpen file
         If strCMDLine.IndexOf("/p") > -1 Then
-            strValue = Nothing
             strValue = Mid(strCMDLine, strCMDLine.IndexOf("/p") + 4)
             strValue = Mid(strValue, 1, strValue.IndexOf(")"))
             strValue = Replace(strValue, Chr(34), "")
@@ -327,8 +318,6 @@ Partial Public Class Form1
         End If
 
         'Load file
-
-        strFileLoad = strTemp
         ' Example: "c:\plots\a.b.plt" gives folder "c:\plots" and name "a.b". A path without "\"
         ' makes Substring throw.
         strFolder = strFileLoad.Substring(0, strFileLoad.LastIndexOf("\"))

@@ -194,7 +194,7 @@ Partial Public Class Form1
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
-        If CInt(Label16.Text.ToString) < 1 Then
+        If CInt(Label16.Text) < 1 Then
             MsgBox(My.Resources.strPLOTMANAGER & ": " & My.Resources.strNOFILESSELECTED & "!", MsgBoxStyle.Exclamation, Text)
         Else
             Dim PrinterExists As Boolean = False
@@ -220,10 +220,6 @@ Partial Public Class Form1
                 Dim mFileInfo As IO.FileInfo
                 'Copies
                 Dim mCopies As Integer
-                'Printer Land
-                Dim PromptSetting
-                'Plot Land
-                Dim mPrintPens
                 Dim mSelect2 As Integer
 
                 ToolStripProgressBar1.Visible = True
@@ -232,7 +228,7 @@ Partial Public Class Form1
                 ' The bar advances once per copy of each file, so Label16 must hold at least the
                 ' sum of all copy counts or Value passes Maximum. The CInt check above also needs
                 ' Label16 to be numeric.
-                ToolStripProgressBar1.Maximum = Label16.Text.ToString
+                ToolStripProgressBar1.Maximum = Label16.Text
 
                 '-----------------------
                 ' Config
@@ -265,7 +261,7 @@ Partial Public Class Form1
                 For mSelect = 0 To Me.ListView1.Items.Count - 1
                     ' Rows with copy count "0" or "-" are skipped here and again in the record
                     ' loop below, so both passes cover the same files.
-                    If Me.ListView1.Items(mSelect).SubItems(3).Text.ToString <> "0" And Me.ListView1.Items(mSelect).SubItems(3).Text.ToString <> "-" Then
+                    If Me.ListView1.Items(mSelect).SubItems(3).Text <> "0" And Me.ListView1.Items(mSelect).SubItems(3).Text <> "-" Then
                         mFile = Button1.Text & "\" & Me.ListView1.Items(mSelect).Text
                         mFileInfo = New IO.FileInfo(mFile)
                         ' A missing file stops the whole run at this point: files before it have
@@ -276,7 +272,7 @@ Partial Public Class Form1
                             Call ListView1_Fill()
                             Exit Sub
                         End If
-                        For mCopies = 1 To Me.ListView1.Items(mSelect).SubItems(3).Text.ToString
+                        For mCopies = 1 To Me.ListView1.Items(mSelect).SubItems(3).Text
                             ToolStripProgressBar1.Value += 1
                             '-----------------------
                             ' evdeRen Config Start
@@ -333,12 +329,12 @@ Partial Public Class Form1
                                 AxScviewer3.Rotation = NumericUpDown4.Value
                                 AxScviewer3.UseDefaultPrinter = False
 
-                                PromptSetting = AxScviewer3.SelectPrinter("", ComboBox1.Text, "")
+                                AxScviewer3.SelectPrinter("", ComboBox1.Text, "")
                                 ' Each copy prints every page of the file, so one copy count means
                                 ' one pass over all pages.
                                 For mSelect2 = 0 To AxScviewer3.GetNumPages - 1
                                     AxScviewer3.CurrentPage = mSelect2
-                                    mPrintPens = AxScviewer3.Print()
+                                    AxScviewer3.Print()
                                 Next
 
                                 AxScviewer3.CloseFile()
@@ -401,12 +397,12 @@ Partial Public Class Form1
                         My.Resources.strCOPIES & ":</div></td></tr>")
 
                     For mSelect = 0 To Me.ListView1.Items.Count - 1
-                        If Me.ListView1.Items(mSelect).SubItems(3).Text.ToString <> "0" And Me.ListView1.Items(mSelect).SubItems(3).Text.ToString <> "-" Then
+                        If Me.ListView1.Items(mSelect).SubItems(3).Text <> "0" And Me.ListView1.Items(mSelect).SubItems(3).Text <> "-" Then
                             mFile = Button1.Text & "\" & Me.ListView1.Items(mSelect).Text
                             AxScviewer3.LoadFile(mFile)
                             ' Counts printed sheets, not files: a 3-page file with 2 copies adds
                             ' 6.
-                            mTotalCopies = mTotalCopies + (AxScviewer3.GetNumPages * CInt(Me.ListView1.Items(mSelect).SubItems(3).Text.ToString))
+                            mTotalCopies = mTotalCopies + (AxScviewer3.GetNumPages * CInt(Me.ListView1.Items(mSelect).SubItems(3).Text))
                             For mSelect2 = 0 To AxScviewer3.GetNumPages - 1
                                 Dim mPaperHeight As Double
                                 Dim mPaperWidth As Double
@@ -437,7 +433,7 @@ Partial Public Class Form1
                                 mDrawingHeight = CInt(mDrawingHeight / 40)
 
                                 'Calculating the area
-                                mPlotArea = mDrawingWidth * mDrawingHeight * Me.ListView1.Items(mSelect).SubItems(3).Text.ToString * 0.000001
+                                mPlotArea = mDrawingWidth * mDrawingHeight * Me.ListView1.Items(mSelect).SubItems(3).Text * 0.000001
                                 ' Each page's area is rounded to two decimals through Format
                                 ' before it is added, so the total matches the sum of the printed
                                 ' column values.
@@ -484,7 +480,7 @@ Partial Public Class Form1
                                 "</td><td class=field_r>" & mFormatPlot & _
                                 "</td><td class=field_r>" & mLandscapePortrait & _
                                 "</td><td class=field_r><div align=right>" & mFormatAreaPlot & _
-                                "</div></td><td class=field_r><div align=right>" & Me.ListView1.Items(mSelect).SubItems(3).Text.ToString & "</div></td></tr>")
+                                "</div></td><td class=field_r><div align=right>" & Me.ListView1.Items(mSelect).SubItems(3).Text & "</div></td></tr>")
 
                             Next
                             AxScviewer3.CloseFile()
@@ -523,7 +519,7 @@ Partial Public Class Form1
             Next
             ' With no row selected, SelectedItems(0) throws and the empty Catch skips syncing
             ' CheckBox3; the count below still runs.
-            If ListView1.SelectedItems(0).SubItems(4).Text.ToString = My.Resources.strYES Then
+            If ListView1.SelectedItems(0).SubItems(4).Text = My.Resources.strYES Then
                 CheckBox3.Checked = True
             Else
                 CheckBox3.Checked = False
@@ -542,7 +538,7 @@ Partial Public Class Form1
                     ListView1.Items(mSelect).SubItems(4).Text = My.Resources.strNO
                 End If
             Next
-            If ListView1.SelectedItems(0).SubItems(4).Text.ToString = My.Resources.strYES Then
+            If ListView1.SelectedItems(0).SubItems(4).Text = My.Resources.strYES Then
                 CheckBox3.Checked = True
             Else
                 CheckBox3.Checked = False

@@ -58,9 +58,7 @@ Partial Public Class Form1
     ''' backslash, LastIndexOf gives -1 and the whole string is returned.
     ''' </summary>
     Function FileFromPath(ByVal strPath As String) As String
-        Dim fileSel As String
-        fileSel = strPath.Substring(strPath.LastIndexOf("\") + 1, (strPath.Length - strPath.LastIndexOf("\") - 1))
-        Return fileSel
+        Return strPath.Substring(strPath.LastIndexOf("\") + 1, (strPath.Length - strPath.LastIndexOf("\") - 1))
     End Function
 
     Private Sub File_ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles File1ToolStripMenuItem.Click, File2ToolStripMenuItem.Click, File3ToolStripMenuItem.Click, File4ToolStripMenuItem.Click, File5ToolStripMenuItem.Click, File6ToolStripMenuItem.Click, File1ToolStripMenuItem1.Click, File2ToolStripMenuItem1.Click, File3ToolStripMenuItem1.Click, File4ToolStripMenuItem1.Click, File5ToolStripMenuItem1.Click, File6ToolStripMenuItem1.Click

@@ -1,4 +1,3 @@
-Imports norvoRia.General
 Imports System.IO
 Imports System.Reflection
 Imports System.Globalization
@@ -76,13 +75,13 @@ Partial Public Class Form1
                 NumericUpDown2.Enabled = True
                 ' Column 3 holds the copy count. Setting the value raises
                 ' NumericUpDown2_ValueChanged, which writes it back and recounts the totals.
-                NumericUpDown2.Value = CInt(lvItems(0).SubItems(3).Text.ToString)
+                NumericUpDown2.Value = CInt(lvItems(0).SubItems(3).Text)
                 Label10.Text = My.Resources.strNUMBEROFCOPIES
                 Button3.Enabled = True
                 CheckBox3.Enabled = True
                 ' Column 4 holds the print flag as localized text. Anything other than strYES
                 ' leaves the box unchecked.
-                If lvItems(0).SubItems(4).Text.ToString = My.Resources.strYES Then
+                If lvItems(0).SubItems(4).Text = My.Resources.strYES Then
                     CheckBox3.Checked = True
                 Else
                     CheckBox3.Checked = False
@@ -323,11 +322,11 @@ Partial Public Class Form1
         For i = 0 To Me.ListView1.Items.Count - 1
             ' Rows whose copy column is "0" or "-" are skipped. For example, rows "2", "0", "-",
             ' "3" give 2 plots and 5 copies.
-            If Me.ListView1.Items(i).SubItems(3).Text.ToString = "0" Or Me.ListView1.Items(i).SubItems(3).Text.ToString = "-" Then
+            If Me.ListView1.Items(i).SubItems(3).Text = "0" Or Me.ListView1.Items(i).SubItems(3).Text = "-" Then
             Else
                 nPlots += 1
                 ' The text is converted implicitly, so a non-numeric entry throws here.
-                nCopies += Me.ListView1.Items(i).SubItems(3).Text.ToString
+                nCopies += Me.ListView1.Items(i).SubItems(3).Text
             End If
         Next
         Label14.Text = nPlots.ToString
@@ -338,7 +337,7 @@ Partial Public Class Form1
         Dim nCopies As Integer = 0
         For i = 0 To Me.ListView1.Items.Count - 1
             ' Rows flagged strNO or "-" are not counted, and both labels receive the same count.
-            If Me.ListView1.Items(i).SubItems(4).Text.ToString = My.Resources.strNO Or Me.ListView1.Items(i).SubItems(4).Text.ToString = "-" Then
+            If Me.ListView1.Items(i).SubItems(4).Text = My.Resources.strNO Or Me.ListView1.Items(i).SubItems(4).Text = "-" Then
             Else
                 nCopies += 1
             End If

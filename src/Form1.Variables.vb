@@ -45,7 +45,7 @@ Partial Public Class Form1
     ''' This runs while the form is being constructed, so scviewer.ocx must exist in the system
     ''' directory or creating Form1 throws.
     ''' </summary>
-    Dim ViewerVersionInfo As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(System.Environment.SystemDirectory.ToString & "\scviewer.ocx")
+    Dim ViewerVersionInfo As System.Diagnostics.FileVersionInfo = System.Diagnostics.FileVersionInfo.GetVersionInfo(System.Environment.SystemDirectory & "\scviewer.ocx")
     Dim ViewerVersion As String = ViewerVersionInfo.FileVersion.Replace(", ", ".")
 #End Region
 
