@@ -544,7 +544,7 @@ ErrorMessage:   ' Called when errors occur.
                 ' Assigning the text to an Integer converts it implicitly. A non-numeric or
                 ' missing Version throws and lands in the Catch, which reports "file not found".
                 intVersion = Reader.ReadElementContentAsString
-                If intVersion <> 1 Then
+                If intVersion <> PersonalPenSettingsVersion Then
                     Reader.Close()
                     MsgBox(My.Resources.strNOTAVALIDPENSETTINGSFILE & " (" & My.Resources.strWRONGVERSION & "): '" & strPenFile & "'!", MsgBoxStyle.Exclamation, My.Resources.strPERSONALPENSETTINGS)
                     ' Every failure path returns False even if the user picks a valid file in

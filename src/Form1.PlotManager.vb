@@ -3,6 +3,7 @@ Imports System.IO
 Imports System.IO.Directory
 Imports System.Drawing.Printing
 Imports System.Runtime.InteropServices
+Imports SCVIEWERLib
 
 
 Partial Public Class Form1
@@ -71,7 +72,7 @@ Partial Public Class Form1
             AutoRotation()
 
             'Zoom
-            AxScviewer2.SetZoomType(1)      '1=Fit, 0=Orginal
+            AxScviewer2.SetZoomType(enumZoomType.ZoomType_FitToPage)
 
             ' PlotFile must contain a "\" or "/": LastIndexOfAny returns -1 otherwise and Substring
             ' throws, here and in the settings lines above.
@@ -164,7 +165,7 @@ Partial Public Class Form1
         AxScviewer2.CurrentPage = ToolStripComboBox1.SelectedIndex
         AutoRotation()
 
-        AxScviewer2.SetZoomType(1)      '1=Fit, 0=Orginal
+        AxScviewer2.SetZoomType(enumZoomType.ZoomType_FitToPage)
 
         Call TabSwitcher()
         Call RotationChecker()

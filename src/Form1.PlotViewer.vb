@@ -533,7 +533,7 @@ Partial Public Class Form1
         '*************************************************************************************
 
         If SelectedItem Is Zoom1ToolStripMenuItem Or SelectedItem Is Zoom1ToolStripMenuItem1 Then
-            AxScviewer2.SetZoomType(1)
+            AxScviewer2.SetZoomType(enumZoomType.ZoomType_FitToPage)
         End If
 
         '*************************************************************************************
@@ -667,7 +667,7 @@ Partial Public Class Form1
         ' so they match the newly shown page.
         ToolStripComboBox1.SelectedIndex = AxScviewer2.CurrentPage
         AutoRotation()
-        AxScviewer2.SetZoomType(1)
+        AxScviewer2.SetZoomType(enumZoomType.ZoomType_FitToPage)
         TabSwitcher()
         RotationChecker()
     End Sub

@@ -293,7 +293,7 @@ Partial Public Class Form1
             AxScviewer1.CurrentPage = CInt(Me.NumericUpDown1.Value - 1)
         Catch
         End Try
-        AxScviewer1.SetZoomType(1)
+        AxScviewer1.SetZoomType(enumZoomType.ZoomType_FitToPage)
         Label1.Text = My.Resources.strPAGE & " " & (AxScviewer1.CurrentPage + 1).ToString & "/" & AxScviewer1.GetNumPages.ToString
         Preview_Info()
     End Sub
