@@ -29,12 +29,6 @@ Partial Public Class Form1
     Dim m_Sort As SortOrder = SortOrder.Descending
 #End Region
 
-#Region "Scviewer open plot at double click"
-#End Region
-
-#Region "Current file variable"
-#End Region
-
     Private SaveDir As String = Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) & "\evdeRen\evdeRen PlotManager"
 
 #End Region
@@ -73,7 +67,6 @@ Partial Public Class Form1
                 components.Dispose()
             End If
         Finally
-            ' Runs even if disposing the components throws.
             MyBase.Dispose(disposing)
         End Try
     End Sub

@@ -7,11 +7,6 @@ Partial Public Class Form1
     'Wird vom Windows Form-Designer benötigt.
     Private components As System.ComponentModel.IContainer
 
-    ''' <summary>
-    ''' Friend WithEvents lets any part of this partial class bind handlers with a Handles clause,
-    ''' and assigning a new control to one of these fields moves those handlers from the old
-    ''' instance to the new one.
-    ''' </summary>
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
@@ -63,10 +58,6 @@ Partial Public Class Form1
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    ''' <summary>
-    ''' NumericUpDown.Value is a Decimal kept between Minimum and Maximum. Setting it outside that
-    ''' range throws ArgumentOutOfRangeException, and integer use needs an explicit conversion.
-    ''' </summary>
     Friend WithEvents NumericUpDown1 As System.Windows.Forms.NumericUpDown
     Friend WithEvents Button2 As System.Windows.Forms.Button
     Friend WithEvents AxScviewer1 As AxSCVIEWERLib.AxScviewer
@@ -198,38 +189,18 @@ Partial Public Class Form1
     Friend WithEvents Edit2_2ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Edit2_3ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Edit2_4ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    ''' <summary>
-    ''' A Windows Forms Timer raises Tick on the UI thread, so its handler can touch controls
-    ''' directly, but a slow handler blocks the message loop while it runs.
-    ''' </summary>
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Friend WithEvents Label27 As System.Windows.Forms.Label
 
-    ''' <summary>
-    ''' Const values are copied into each referencing assembly at compile time, so a change to this
-    ''' string only reaches other assemblies after they are rebuilt.
-    ''' </summary>
     Public Const ProgName As String = "PlotManager"
-    ''' <summary>
-    ''' Like ProgName, this Public Const is baked into any other assembly that reads it, so rebuild
-    ''' those too when the number changes.
-    ''' </summary>
     Public Const PersonalPenSettingsVersion As Integer = 1
 
     Private sVersion As String
 
-    ''' <summary>
-    ''' VB names are case-insensitive, so a local or parameter spelled username in a method of this
-    ''' class hides this field.
-    ''' </summary>
     Private USERNAME As String
     Private PlotViewerPathName As String
     Private PlotViewerFileName As String
 
-    ''' <summary>
-    ''' Nothing until a file is assigned, so String.IsNullOrEmpty covers both that case and an empty
-    ''' path.
-    ''' </summary>
     Private AxScviewerCurrentFile As String
 
 End Class
